@@ -582,13 +582,13 @@ IAMERROR:
         If e.Button = MouseButtons.Right Then tv.SelectedNode = e.Node
     End Sub
 
-    Private Sub cms_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cms.ItemClicked
+    Private Sub cms_ItemClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiDel.Click, tsmiRecycle.Click, tsmiCopy.Click, tsmiRename.Click, tsmiMove.Click, tsmiPath.Click, tsmiRun.Click, tsmiProp.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
 
         ' The menu is hidden before the action so dialogs opened by the action do not appear under
-        ' it.
+        ' it. The items' Click is handled, since under Mono the shortcut keys raise it alone.
         cms.Visible = False
-        ToolbarClicked(e.ClickedItem)
+        ToolbarClicked(sender)
     End Sub
 
     'Keyboard
@@ -763,7 +763,7 @@ IAMERROR:
             MsgBox(tn.Name & vbCrLf & "no longer exists and will be removed from 1Tree Basic.", vbExclamation)
             ' The node is removed from the tree here, so callers that get False must not use it
             ' further.
-            tv.Nodes.Remove(tn)
+            tn.Remove()
             CheckExisting = False
         End If
     End Function
