@@ -582,13 +582,13 @@ IAMERROR:
         If e.Button = MouseButtons.Right Then tv.SelectedNode = e.Node
     End Sub
 
-    Private Sub cms_ItemClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiDel.Click, tsmiRecycle.Click, tsmiCopy.Click, tsmiRename.Click, tsmiMove.Click, tsmiPath.Click, tsmiRun.Click, tsmiProp.Click
+    Private Sub cms_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cms.ItemClicked
         If Not startPath Like "*Debug" Then On Error Resume Next
 
         ' The menu is hidden before the action so dialogs opened by the action do not appear under
-        ' it. The items' Click is handled, since under Mono the shortcut keys raise it alone.
+        ' it.
         cms.Visible = False
-        ToolbarClicked(sender)
+        ToolbarClicked(e.ClickedItem)
     End Sub
 
     'Keyboard
