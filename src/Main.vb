@@ -343,9 +343,9 @@ Public Class Main
         ' A cancelled dialog leaves SelectedPath empty.
         If fbd.SelectedPath.Length < 1 Then Exit Sub
 
-        ' The trailing "\*" limits the match to real subfolders. Source "d:\data" matches
-        ' destination "d:\data\sub" but not "d:\database".
-        If fbd.SelectedPath.ToLower Like tv.SelectedNode.Name.ToLower & "\*" Then
+        ' The trailing "[\/]*" limits the match to real subfolders, with either separator. Source
+        ' "d:\data" matches destination "d:\data\sub" but not "d:\database".
+        If fbd.SelectedPath.ToLower Like tv.SelectedNode.Name.ToLower & "[\/]*" Then
             MsgBox("Cannot copy '" & tv.SelectedNode.Name & "' to '" & fbd.SelectedPath & "' due to the destination folder is a subfolder of the selected folder.", vbInformation)
             Exit Sub
         End If
@@ -432,7 +432,7 @@ Public Class Main
         fbd.ShowDialog()
         If fbd.SelectedPath.Length < 1 Then Exit Sub
 
-        If fbd.SelectedPath.ToLower Like tv.SelectedNode.Name.ToLower & "\*" Then
+        If fbd.SelectedPath.ToLower Like tv.SelectedNode.Name.ToLower & "[\/]*" Then
             MsgBox("Cannot move '" & tv.SelectedNode.Name & "' to '" & fbd.SelectedPath & "' due to the destination folder is a subfolder of the selected folder.", vbInformation)
             Exit Sub
         End If
