@@ -8,6 +8,11 @@ Public Class JobTests
         Return File.ReadAllText(ExplorerLog)
     End Function
 
+    ''' <summary>The ready drives that the tree shows while CD and network drives are hidden.</summary>
+    Private Shared Function ShownDrives() As Integer
+        Return DriveInfo.GetDrives().Where(Function(d) d.IsReady AndAlso d.DriveType <> DriveType.CDRom AndAlso d.DriveType <> DriveType.Network).Count()
+    End Function
+
     <Fact>
     Sub Job01_Start_ShowsTrialTitleSavesDefaultsAndListsDrives()
         Dim data As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
@@ -30,8 +35,7 @@ Public Class JobTests
         Assert.Contains("<value>~</value>", config)
 
         Run(Sub()
-                Dim ready = DriveInfo.GetDrives().Where(Function(d) d.IsReady AndAlso d.DriveType <> DriveType.CDRom AndAlso d.DriveType <> DriveType.Network)
-                Assert.Equal(ready.Count(), MainWindow.tv.Nodes.Count)
+                Assert.Equal(ShownDrives(), MainWindow.tv.Nodes.Count)
                 Dim tags = MainWindow.tv.Nodes.Cast(Of TreeNode).Select(Function(n) CLng(n.Tag)).ToList()
                 Assert.Equal(tags.OrderByDescending(Function(t) t), tags)
                 For Each n As TreeNode In MainWindow.tv.Nodes
@@ -219,7 +223,7 @@ Public Class JobTests
                                MainWindow.tsmiReloadSel.PerformClick()
                                Assert.Null(node.TreeView)
                                MainWindow.tsmiReloadTree.PerformClick()
-                               Assert.Equal(DriveInfo.GetDrives().Where(Function(d) d.IsReady AndAlso d.DriveType <> DriveType.CDRom AndAlso d.DriveType <> DriveType.Network).Count(), MainWindow.tv.Nodes.Count)
+                               Assert.Equal(ShownDrives(), MainWindow.tv.Nodes.Count)
                                Assert.DoesNotContain(MainWindow.tv.Nodes.Cast(Of TreeNode), Function(n) n.Level > 0 AndAlso n.Name = box.Dir)
                            End Sub, "OK")
             Assert.Equal({"This action will reset the resources tree, are you sure to continue?"}, seen)

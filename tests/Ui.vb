@@ -128,22 +128,22 @@ Friend Module Ui
     End Sub
 
     Private Sub Answer(ByVal f As Form, ByVal reply As Object)
-            Dim tree = Controls(f).FirstOrDefault(Function(c) c.GetType().Name = "FolderBrowserTreeView")
-            If TypeOf reply Is Action(Of Form) Then
-                CType(reply, Action(Of Form))(f)
-            ElseIf f.GetType().Name = "MessageBoxForm" Then
-                Seen.Add(CStr(Field(f, "msgbox_text")))
-                Click(f, CStr(reply))
-            ElseIf tree IsNot Nothing Then
-                Dim dialog As Object = Field(tree, "parentDialog")
-                Seen.Add(CType(dialog, FolderBrowserDialog).Description)
-                dialog.GetType().GetField("selectedPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(dialog, reply)
-                Click(f, If(reply Is Nothing, "Cancel", "OK"))
-            Else
-                Seen.Add(Controls(f).OfType(Of Label).First().Text)
-                Controls(f).OfType(Of TextBox).First().Text = CStr(reply)
-                Click(f, If(reply Is Nothing, "Cancel", "OK"))
-            End If
+        Dim tree = Controls(f).FirstOrDefault(Function(c) c.GetType().Name = "FolderBrowserTreeView")
+        If TypeOf reply Is Action(Of Form) Then
+            CType(reply, Action(Of Form))(f)
+        ElseIf f.GetType().Name = "MessageBoxForm" Then
+            Seen.Add(CStr(Field(f, "msgbox_text")))
+            Click(f, CStr(reply))
+        ElseIf tree IsNot Nothing Then
+            Dim dialog As Object = Field(tree, "parentDialog")
+            Seen.Add(CType(dialog, FolderBrowserDialog).Description)
+            dialog.GetType().GetField("selectedPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(dialog, reply)
+            Click(f, If(reply Is Nothing, "Cancel", "OK"))
+        Else
+            Seen.Add(Controls(f).OfType(Of Label).First().Text)
+            Controls(f).OfType(Of TextBox).First().Text = CStr(reply)
+            Click(f, If(reply Is Nothing, "Cancel", "OK"))
+        End If
     End Sub
 
     Sub New()
