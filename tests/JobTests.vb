@@ -165,12 +165,13 @@ Public Class JobTests
     <Fact>
     Sub Job09_Run_OpensItemThroughExplorer()
         Using box As New Sandbox
-            Dim target As String = box.Make("run me.txt", 1)
+            Dim target As String = box.Make("small.dat", 1)
             Run(Sub()
                     box.Open(target)
+                    Pick(MainWindow.tsmiRename)
                     Press(Keys.F9)
-                End Sub)
-            Assert.Contains("explorer: " & target & vbLf, Log())
+                End Sub, "renamed.dat")
+            Assert.Contains("explorer: " & box.Dir & "\renamed.dat" & vbLf, Log())
         End Using
     End Sub
 
