@@ -120,6 +120,8 @@ EVK:
             Case "Right"
                 Main.ts.Parent = Main.tsc.RightToolStripPanel
         End Select
+        ' Under Mono a strip back in a horizontal panel keeps a side's height: give it its items' height again.
+        If Main.ts.Orientation = Orientation.Horizontal Then Main.ts.Height = Main.ts.Items.Cast(Of ToolStripItem).Max(Function(i) i.GetPreferredSize(Size.Empty).Height + i.Margin.Vertical) + Main.ts.Padding.Vertical
     End Sub
 
     Sub SetTreeFont(ByVal fn As String, ByVal fs As Double)

@@ -193,6 +193,7 @@ Public Class JobTests
         Dim seen = Run(Sub()
                            Press(Keys.F7)
                            Assert.Equal(12, My.Settings.fontSize)
+                           Assert.Equal("Tahoma", My.Settings.fontName)
                            Assert.Equal("Bottom", My.Settings.toolbarLocation)
                            Assert.Equal(MainWindow.tsc.BottomToolStripPanel, MainWindow.ts.Parent)
                            SelfService.InitSettings()

@@ -43,6 +43,17 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Sub AdjustToolbar_BackFromSideKeepsToolbarAndTreeHeights()
+        Run(Sub()
+                SelfService.AdjustToolbar("Top")
+                Dim toolbar As Integer = MainWindow.ts.Height, tree As Integer = MainWindow.tv.Height
+                SelfService.AdjustToolbar("Left")
+                SelfService.AdjustToolbar("Top")
+                Assert.Equal({toolbar, tree}, {MainWindow.ts.Height, MainWindow.tv.Height})
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub Rename_RefusesDriveKeepsSameOrEmptyNameAndReportsFailure()
         Using box As New Sandbox
             Dim source As String = box.Make("a.txt", 1)
