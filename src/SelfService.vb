@@ -122,6 +122,7 @@ EVK:
         End Select
         ' Under Mono a strip back in a horizontal panel keeps a side's height: give it its items' height again.
         If Main.ts.Orientation = Orientation.Horizontal Then Main.ts.Height = Main.ts.Items.Cast(Of ToolStripItem).Max(Function(i) i.GetPreferredSize(Size.Empty).Height + i.Margin.Vertical) + Main.ts.Padding.Vertical
+        Main.tsc.PerformLayout() ' Mono does not always lay out the panels again after the strip moves
     End Sub
 
     Sub SetTreeFont(ByVal fn As String, ByVal fs As Double)

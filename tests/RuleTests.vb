@@ -54,6 +54,16 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Sub AdjustToolbar_BackToALeftPlaceLaysOutBothPanels()
+        Run(Sub()
+                SelfService.AdjustToolbar("Bottom")
+                SelfService.AdjustToolbar("Top")
+                SelfService.AdjustToolbar("Bottom")
+                Assert.Equal({0, MainWindow.ts.Height}, {MainWindow.tsc.TopToolStripPanel.Height, MainWindow.tsc.BottomToolStripPanel.Height})
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub Rename_RefusesDriveKeepsSameOrEmptyNameAndReportsFailure()
         Using box As New Sandbox
             Dim source As String = box.Make("a.txt", 1)
