@@ -7,7 +7,7 @@ Public Class Splash
     Private Sub Me_SizeChanged(ByVal sender As Object, _
     ByVal e As System.EventArgs) Handles Me.SizeChanged
         ' pbSplash auto-sizes to its image, so the form always matches the picture.
-        Me.Size = Me.pbSplash.Size ' prevent any scaling taken place
+        Me.ClientSize = Me.pbSplash.Size ' prevent any scaling taken place
     End Sub
 
     Public Sub New()
