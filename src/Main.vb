@@ -150,7 +150,6 @@ Public Class Main
                 End If
             End If
 
-            info = ""
             Try
                 info = IntelligentSize(subf.Size)
                 size = subf.Size.ToString
@@ -166,30 +165,29 @@ Public Class Main
             e.Node.Nodes.Add(tn)
         Next
 
-        For Each sub_t As IWshRuntimeLibrary.File In folder.Files
+        For Each subFile As IWshRuntimeLibrary.File In folder.Files
             If e.Node.Level > 2 Then
                 If Not InStrings(licenseType, New String() {"1", "2", "3"}) Then
-                    name = sub_t.Name & " " & My.Settings.separator & " Trial Version Limitation"
+                    name = subFile.Name & " " & My.Settings.separator & " Trial Version Limitation"
                     Dim tn0 As New TreeNode(name, 2, 2)
-                    tn0.Name = sub_t.Path
+                    tn0.Name = subFile.Path
                     tn0.Tag = "0"
                     e.Node.Nodes.Add(tn0)
                     Continue For
                 End If
             End If
 
-            info = ""
             Try
-                info = IntelligentSize(sub_t.Size)
-                size = sub_t.Size.ToString
+                info = IntelligentSize(subFile.Size)
+                size = subFile.Size.ToString
             Catch ex As Exception
                 info = "Cannot Compute Size"
                 size = "0"
             End Try
 
-            name = sub_t.Name & " " & My.Settings.separator & " " & info
+            name = subFile.Name & " " & My.Settings.separator & " " & info
             Dim tn As New TreeNode(name, 2, 2)
-            tn.Name = sub_t.Path
+            tn.Name = subFile.Path
             tn.Tag = size
             e.Node.Nodes.Add(tn)
         Next
@@ -290,9 +288,9 @@ Public Class Main
 
         ' Whether the item is a file is captured before deleting, because afterwards a missing
         ' path can no longer tell a file from a folder.
-        Dim ison_t As Boolean = FileIO.FileSystem.FileExists(tv.SelectedNode.Name)
+        Dim isFile As Boolean = FileIO.FileSystem.FileExists(tv.SelectedNode.Name)
         Try
-            If ison_t Then
+            If isFile Then
                 If permanently Then
                     'Delete file (permanently)
                     FileIO.FileSystem.DeleteFile(tv.SelectedNode.Name, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.DeletePermanently)
@@ -315,7 +313,7 @@ Public Class Main
 
 
         'If it is not deleted successfully, don't remove it from the tree (Use an instance of Exception to capture the operation result is not perfect, better to make sure it is removed actually)
-        If ison_t Then
+        If isFile Then
             ' Success is judged by whether the path still exists, not by an exception. Cancelling
             ' a dialog or a failure is caught silently above.
             If Not FileIO.FileSystem.FileExists(tv.SelectedNode.Name) Then tv.SelectedNode.Remove()
@@ -367,16 +365,16 @@ Public Class Main
                     FileIO.FileSystem.CopyFile(tv.SelectedNode.Name, fbd.SelectedPath & "\" & fInfo.Name, FileIO.UIOption.AllDialogs)
                 End If
             Else
-                Dim fInfo As New DirectoryInfo(tv.SelectedNode.Name)
-                If fbd.SelectedPath.ToLower = fInfo.Parent.FullName.ToLower Then
+                Dim dInfo As New DirectoryInfo(tv.SelectedNode.Name)
+                If fbd.SelectedPath.ToLower = dInfo.Parent.FullName.ToLower Then
                     For i As Integer = 0 To 1000
-                        If Not FileIO.FileSystem.DirectoryExists(fbd.SelectedPath & "\1T Copy " & i & " - " & fInfo.Name) Then
-                            FileIO.FileSystem.CopyDirectory(tv.SelectedNode.Name, fbd.SelectedPath & "\1T Copy " & i & " - " & fInfo.Name, FileIO.UIOption.AllDialogs)
+                        If Not FileIO.FileSystem.DirectoryExists(fbd.SelectedPath & "\1T Copy " & i & " - " & dInfo.Name) Then
+                            FileIO.FileSystem.CopyDirectory(tv.SelectedNode.Name, fbd.SelectedPath & "\1T Copy " & i & " - " & dInfo.Name, FileIO.UIOption.AllDialogs)
                             Exit For
                         End If
                     Next
                 Else
-                    FileIO.FileSystem.CopyDirectory(tv.SelectedNode.Name, fbd.SelectedPath & "\" & fInfo.Name, FileIO.UIOption.AllDialogs)
+                    FileIO.FileSystem.CopyDirectory(tv.SelectedNode.Name, fbd.SelectedPath & "\" & dInfo.Name, FileIO.UIOption.AllDialogs)
                 End If
             End If
         Catch ex As Exception
@@ -437,33 +435,31 @@ Public Class Main
             Exit Sub
         End If
 
-        Dim ison_t As Boolean = FileIO.FileSystem.FileExists(tv.SelectedNode.Name)
+        Dim isFile As Boolean = FileIO.FileSystem.FileExists(tv.SelectedNode.Name)
         Try
-            If ison_t Then
-                Dim fileName As FileInfo
-                fileName = New FileInfo(tv.SelectedNode.Name)
+            If isFile Then
+                Dim fInfo As New FileInfo(tv.SelectedNode.Name)
                 ' Moving into the item's current folder is refused here, while copying renames
                 ' instead.
-                If fbd.SelectedPath.ToLower = fileName.DirectoryName.ToLower Then
+                If fbd.SelectedPath.ToLower = fInfo.DirectoryName.ToLower Then
                     MsgBox("Cannot move '" & tv.SelectedNode.Name & "' to '" & fbd.SelectedPath & "' due to the destination is the source folder.", vbInformation)
                     Exit Sub
                 End If
-                FileIO.FileSystem.MoveFile(tv.SelectedNode.Name, fbd.SelectedPath & "\" & fileName.Name, FileIO.UIOption.AllDialogs)
+                FileIO.FileSystem.MoveFile(tv.SelectedNode.Name, fbd.SelectedPath & "\" & fInfo.Name, FileIO.UIOption.AllDialogs)
             Else
-                Dim dirName As DirectoryInfo
-                dirName = New DirectoryInfo(tv.SelectedNode.Name)
-                If fbd.SelectedPath.ToLower = dirName.Parent.FullName.ToLower Then
+                Dim dInfo As New DirectoryInfo(tv.SelectedNode.Name)
+                If fbd.SelectedPath.ToLower = dInfo.Parent.FullName.ToLower Then
                     MsgBox("Cannot move '" & tv.SelectedNode.Name & "' to '" & fbd.SelectedPath & "' due to the destination is the source folder.", vbInformation)
                     Exit Sub
                 End If
-                FileIO.FileSystem.MoveDirectory(tv.SelectedNode.Name, fbd.SelectedPath & "\" & dirName.Name, FileIO.UIOption.AllDialogs)
+                FileIO.FileSystem.MoveDirectory(tv.SelectedNode.Name, fbd.SelectedPath & "\" & dInfo.Name, FileIO.UIOption.AllDialogs)
             End If
         Catch ex As Exception
             'Do nothing
         End Try
 
         'If it is not moved successfully, don't remove it from the tree (Use an instance of Exception to capture the operation result is not perfect, better to make sure it is removed actually)
-        If ison_t Then
+        If isFile Then
             ' As with deleting, the tree follows what actually exists on disk after the attempt.
             If Not FileIO.FileSystem.FileExists(tv.SelectedNode.Name) Then tv.SelectedNode.Remove()
         Else
@@ -551,14 +547,14 @@ Public Class Main
             Catch ex As Exception
                 ' Any failure from Rename jumps to the same message as a rename that left no item
                 ' at the new path.
-                GoTo IAMERROR
+                GoTo RenameFailed
             End Try
 
             If FileIO.FileSystem.DirectoryExists(pth & fnm_new) OrElse FileIO.FileSystem.FileExists(pth & fnm_new) Then
                 tv.SelectedNode.Text = tv.SelectedNode.Text.Replace(fnm_old, fnm_new)
                 tv.SelectedNode.Name = pth & fnm_new
             Else
-IAMERROR:
+RenameFailed:
                 MsgBox("Cannot rename " & fnm_old & " to " & fnm_new & " because of the following reasons:" & vbCrLf & _
                 "1. This resource is in use." & vbCrLf & _
                 "2. You have not enough permission to rename it." & vbCrLf & _
