@@ -71,7 +71,7 @@ EVK:
             c = client.DownloadString("http://software.example/latestver-b.txt")
             If c.Length > 2 Then
                 If c.Length < 10 Then
-                    If c <> "4.0" Then
+                    If c <> MAIN_VER Then
                         If MsgBox( _
                                   "New version found, please click <OK> to exit 1Tree Basic, view the update and download the latest upgrade package, to abandon upgrading, please click <Cancel>.", _
                                   MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.Question Or MsgBoxStyle.OkCancel _
@@ -128,7 +128,7 @@ EVK:
     Sub SetTreeFont(ByVal fn As String, ByVal fs As Double)
         On Error Resume Next
         Dim f As New FontFamily(fn)
-        Main.tv.Font = New Font(f, CSng(fs), CType(IIf(f.IsStyleAvailable(FontStyle.Regular), FontStyle.Regular, FontStyle.Italic), FontStyle))
+        Main.tv.Font = New Font(f, CSng(fs), If(f.IsStyleAvailable(FontStyle.Regular), FontStyle.Regular, FontStyle.Italic))
     End Sub
 
     Sub InitSettings()
